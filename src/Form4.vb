@@ -70,11 +70,15 @@ Public Class Form4
             If IO.Directory.Exists(Form2.TextBox1.Text) Then
                 ' The game name is the file name up to its first dot, so "Zelda.v2.nds" shows as
                 ' "Zelda" and shares descriptions with "Zelda.nds".
-                Label2.Text = di.GetFiles("*.nds").ElementAt(counter).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(counter).ToString.IndexOf("."))
+                Label2.Text = di.GetFiles("*.nds").ElementAt(counter).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter).Name.IndexOf("."))
                 If counter = 0 Then
-                    Label1.Text = di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).ToString.IndexOf("."))
+                    Label1.Text = di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).Name.Substring(0, di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).Name.IndexOf("."))
                 End If
-                Label3.Text = di.GetFiles("*.nds").ElementAt(counter + 1).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(counter + 1).ToString.IndexOf("."))
+                If counter = di.GetFiles("*.nds").Length - 1 Then
+                    Label3.Text = di.GetFiles("*.nds").ElementAt(0).Name.Substring(0, di.GetFiles("*.nds").ElementAt(0).Name.IndexOf("."))
+                Else
+                    Label3.Text = di.GetFiles("*.nds").ElementAt(counter + 1).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter + 1).Name.IndexOf("."))
+                End If
             Else
                 MsgBox("The ROMs specified path Is NOT available, please select other ROMs path", vbCritical, "Data load error")
             End If
@@ -98,18 +102,18 @@ Public Class Form4
             counter = 0
         End If
         If IO.Directory.Exists(Form2.TextBox1.Text) Then
-            Label2.Text = di.GetFiles("*.nds").ElementAt(counter).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(counter).ToString.IndexOf("."))
+            Label2.Text = di.GetFiles("*.nds").ElementAt(counter).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter).Name.IndexOf("."))
             ' The neighbours wrap around as well. With 3 files and counter 0, the previous game is
             ' index 2 and the next is index 1.
             If counter = 0 Then
-                Label1.Text = di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).ToString.IndexOf("."))
+                Label1.Text = di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).Name.Substring(0, di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).Name.IndexOf("."))
             Else
-                Label1.Text = di.GetFiles("*.nds").ElementAt(counter - 1).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(counter - 1).ToString.IndexOf("."))
+                Label1.Text = di.GetFiles("*.nds").ElementAt(counter - 1).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter - 1).Name.IndexOf("."))
             End If
             If counter = di.GetFiles("*.nds").Length - 1 Then
-                Label3.Text = di.GetFiles("*.nds").ElementAt(0).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(0).ToString.IndexOf("."))
+                Label3.Text = di.GetFiles("*.nds").ElementAt(0).Name.Substring(0, di.GetFiles("*.nds").ElementAt(0).Name.IndexOf("."))
             Else
-                Label3.Text = di.GetFiles("*.nds").ElementAt(counter + 1).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(counter + 1).ToString.IndexOf("."))
+                Label3.Text = di.GetFiles("*.nds").ElementAt(counter + 1).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter + 1).Name.IndexOf("."))
             End If
 
         Else
@@ -130,16 +134,16 @@ Public Class Form4
             counter = di.GetFiles("*.nds").Length - 1
         End If
         If IO.Directory.Exists(Form2.TextBox1.Text) Then
-            Label2.Text = di.GetFiles("*.nds").ElementAt(counter).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(counter).ToString.IndexOf("."))
+            Label2.Text = di.GetFiles("*.nds").ElementAt(counter).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter).Name.IndexOf("."))
             If counter = 0 Then
-                Label1.Text = di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).ToString.IndexOf("."))
+                Label1.Text = di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).Name.Substring(0, di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).Name.IndexOf("."))
             Else
-                Label1.Text = di.GetFiles("*.nds").ElementAt(counter - 1).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(counter - 1).ToString.IndexOf("."))
+                Label1.Text = di.GetFiles("*.nds").ElementAt(counter - 1).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter - 1).Name.IndexOf("."))
             End If
             If counter = di.GetFiles("*.nds").Length - 1 Then
-                Label3.Text = di.GetFiles("*.nds").ElementAt(0).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(0).ToString.IndexOf("."))
+                Label3.Text = di.GetFiles("*.nds").ElementAt(0).Name.Substring(0, di.GetFiles("*.nds").ElementAt(0).Name.IndexOf("."))
             Else
-                Label3.Text = di.GetFiles("*.nds").ElementAt(counter + 1).ToString.Substring(0, di.GetFiles("*.nds").ElementAt(counter + 1).ToString.IndexOf("."))
+                Label3.Text = di.GetFiles("*.nds").ElementAt(counter + 1).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter + 1).Name.IndexOf("."))
             End If
         Else
             MsgBox("The ROMs specified path Is NOT available, please select other ROMs path", vbCritical, "Data load error")
