@@ -94,14 +94,14 @@ Public Class Form4
         Dim diar1 As IO.FileInfo()
         Dim directorem As String = ""
         di = New IO.DirectoryInfo(Form2.TextBox1.Text)
-        diar1 = di.GetFiles("*.nds")
-        counter += 1
-        ' Moving down past the last file wraps to the first. The index follows the order GetFiles
-        ' returns.
-        If counter = di.GetFiles("*.nds").Length Then
-            counter = 0
-        End If
-        If IO.Directory.Exists(Form2.TextBox1.Text) Then
+        If IO.Directory.Exists(Form2.TextBox1.Text) AndAlso di.GetFiles("*.nds").Length > 0 Then
+            diar1 = di.GetFiles("*.nds")
+            counter += 1
+            ' Moving down past the last file wraps to the first. The index follows the order GetFiles
+            ' returns.
+            If counter = di.GetFiles("*.nds").Length Then
+                counter = 0
+            End If
             Label2.Text = di.GetFiles("*.nds").ElementAt(counter).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter).Name.IndexOf("."))
             ' The neighbours wrap around as well. With 3 files and counter 0, the previous game is
             ' index 2 and the next is index 1.
@@ -127,13 +127,13 @@ Public Class Form4
         Dim diar1 As IO.FileInfo()
         Dim directorem As String = ""
         di = New IO.DirectoryInfo(Form2.TextBox1.Text)
-        diar1 = di.GetFiles("*.nds")
-        counter -= 1
-        ' Moving up past the first file wraps to the last.
-        If counter = -1 Then
-            counter = di.GetFiles("*.nds").Length - 1
-        End If
-        If IO.Directory.Exists(Form2.TextBox1.Text) Then
+        If IO.Directory.Exists(Form2.TextBox1.Text) AndAlso di.GetFiles("*.nds").Length > 0 Then
+            diar1 = di.GetFiles("*.nds")
+            counter -= 1
+            ' Moving up past the first file wraps to the last.
+            If counter = -1 Then
+                counter = di.GetFiles("*.nds").Length - 1
+            End If
             Label2.Text = di.GetFiles("*.nds").ElementAt(counter).Name.Substring(0, di.GetFiles("*.nds").ElementAt(counter).Name.IndexOf("."))
             If counter = 0 Then
                 Label1.Text = di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).Name.Substring(0, di.GetFiles("*.nds").ElementAt(di.GetFiles("*.nds").Length - 1).Name.IndexOf("."))

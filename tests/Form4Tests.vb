@@ -98,6 +98,11 @@ Public Class Form4Tests
         Assert.Equal("", form.TextBox1.Text)
         Click(form.Button4)
         AssertShows(games(2), games(0), games(1))
+        For Each folder In {Path.Combine(romFolder, "missing"), Directory.CreateDirectory(Path.Combine(romFolder, "empty")).FullName}
+            NDS_ROM_Loader.My.MyProject.Forms.Form2.TextBox1.Text = folder
+            Assert.Equal({"Data load error"}, Click(form.Button4, "OK"))
+            AssertShows(games(2), games(0), games(1))
+        Next
     End Sub
 
     <Fact>
@@ -107,6 +112,11 @@ Public Class Form4Tests
         AssertShows(games(1), games(2), games(0))
         Click(form.Button3)
         AssertShows(games(0), games(1), games(2))
+        For Each folder In {Path.Combine(romFolder, "missing"), Directory.CreateDirectory(Path.Combine(romFolder, "empty")).FullName}
+            NDS_ROM_Loader.My.MyProject.Forms.Form2.TextBox1.Text = folder
+            Assert.Equal({"Data load error"}, Click(form.Button3, "OK"))
+            AssertShows(games(0), games(1), games(2))
+        Next
     End Sub
 
     <Fact>
