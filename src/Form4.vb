@@ -5,7 +5,6 @@ Public Class Form4
     Dim txtLocation As String
     Dim counter As Integer = 0
     Dim stFilePathAndName As String
-    Dim copyNamefile As String
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' This is plain string joining, so Form2.TextBox2 must end with a path separator. For
@@ -60,7 +59,6 @@ Public Class Form4
         Try
             Dim di As IO.DirectoryInfo
             Dim diar1 As IO.FileInfo()
-            Dim directorem As String = ""
             ' A missing ROM path makes GetFiles throw before the Exists check. The Catch below
             ' reports it and opens Form2.
             di = New IO.DirectoryInfo(Form2.TextBox1.Text)
@@ -91,11 +89,8 @@ Public Class Form4
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim di As IO.DirectoryInfo
-        Dim diar1 As IO.FileInfo()
-        Dim directorem As String = ""
         di = New IO.DirectoryInfo(Form2.TextBox1.Text)
         If IO.Directory.Exists(Form2.TextBox1.Text) AndAlso di.GetFiles("*.nds").Length > 0 Then
-            diar1 = di.GetFiles("*.nds")
             counter += 1
             ' Moving down past the last file wraps to the first. The index follows the order GetFiles
             ' returns.
@@ -124,11 +119,8 @@ Public Class Form4
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim di As IO.DirectoryInfo
-        Dim diar1 As IO.FileInfo()
-        Dim directorem As String = ""
         di = New IO.DirectoryInfo(Form2.TextBox1.Text)
         If IO.Directory.Exists(Form2.TextBox1.Text) AndAlso di.GetFiles("*.nds").Length > 0 Then
-            diar1 = di.GetFiles("*.nds")
             counter -= 1
             ' Moving up past the first file wraps to the last.
             If counter = -1 Then
