@@ -47,9 +47,7 @@ Public Class Form4
         End If
 
         If IO.File.Exists(txtLocation) Then
-            Dim fileReader As String
-            fileReader = My.Computer.FileSystem.ReadAllText(txtLocation)
-            TextBox1.Text = fileReader
+            TextBox1.Text = My.Computer.FileSystem.ReadAllText(txtLocation)
         Else
             TextBox1.Text = ""
         End If
@@ -162,10 +160,8 @@ Public Class Form4
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         txtLocation = Form2.TextBox2.Text + Label2.Text + ".nds.txt"
-        Dim writeToFile As String
-        writeToFile = TextBox1.Text
         ' The description file is replaced without asking, unlike the image.
-        File.WriteAllText(txtLocation, writeToFile)
+        File.WriteAllText(txtLocation, TextBox1.Text)
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
@@ -185,10 +181,8 @@ Public Class Form4
             MsgBox("You have not choosen a picture to display", vbCritical, "File Warning")
         End If
         Label4.Text = ""
-        Dim writeToFile As String
-        writeToFile = TextBox1.Text
         ' The text is saved even when the picture step only warned.
-        File.WriteAllText(txtLocation, writeToFile)
+        File.WriteAllText(txtLocation, TextBox1.Text)
     End Sub
 
 End Class
